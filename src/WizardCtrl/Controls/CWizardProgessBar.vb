@@ -88,7 +88,7 @@ Public Class CWizardProgessBar
             Return m_CurrentStep
         End Get
         Set(ByVal Value As Integer)
-            If ((m_CurrentStep > 0) And (m_CurrentStep <= m_NoOfSteps)) Then
+            If ((Value > 0) And (Value <= m_NoOfSteps)) Then
                 ' Assigning the current step again neither redraws nor raises StateChanged; a
                 ' change raises it with the UserDefined trigger.
                 If (m_CurrentStep <> Value) Then
@@ -107,7 +107,7 @@ Public Class CWizardProgessBar
             Return m_NoOfSteps
         End Get
         Set(ByVal Value As Integer)
-            If (NoOfSteps > 1) Then
+            If (Value > 1) Then
                 m_NoOfSteps = Value
                 UpdateProgressBar()
             Else
