@@ -1,5 +1,5 @@
 ''' <summary>
-''' One test a job of JOBS.md, each through a Wizard on a shown form, as a host uses it.
+''' Tests that drive a Wizard on a shown form, as a host uses it.
 ''' </summary>
 Public Class WizardTests
     Implements IDisposable
@@ -34,7 +34,7 @@ Public Class WizardTests
     End Sub
 
     <Fact>
-    Public Sub J1_SecondPageReplacesFirstAndFillsArea()
+    Public Sub SecondPageReplacesFirstAndFillsArea()
         Dim first As New UserControl()
         Dim second As New UserControl()
         Dim area As Control = Part("pnl_ApplicationArea")
@@ -47,14 +47,14 @@ Public Class WizardTests
     End Sub
 
     <Fact>
-    Public Sub J2_ProgressBarBackcolorColoursBarAndPanel()
+    Public Sub ProgressBarBackcolorColoursBarAndPanel()
         m_Wizard.ProgressBarBackcolor = Color.Gold
         Assert.Equal(Color.Gold, Part("pnl_ProgressBar").BackColor)
         Assert.Equal(Color.Gold, Part("CWizardProgessBar1").BackColor)
     End Sub
 
     <Fact>
-    Public Sub J3_CurrentStepRaisesUserDefinedAndRefusesOutOfRange()
+    Public Sub CurrentStepRaisesUserDefinedAndRefusesOutOfRange()
         AddHandler m_Wizard.StateChanged, AddressOf Wizard_StateChanged
         m_Wizard.CurrentStep = 2
         AssertOneEvent(CWizardProgessBar.StateChangeTrigger.UserDefined, 2)
@@ -69,7 +69,7 @@ Public Class WizardTests
     End Sub
 
     <Fact>
-    Public Sub J4_ButtonsNavigateAndRaiseStateChanged()
+    Public Sub ButtonsNavigateAndRaiseStateChanged()
         Dim back As Button = Part("btn_Back")
         Dim nextBtn As Button = Part("btn_Next")
         Dim cancel As Button = Part("btn_Cancel")
@@ -94,7 +94,7 @@ Public Class WizardTests
     End Sub
 
     <Fact>
-    Public Sub J5_BackAndCancelFollowTheirFlagsOnlyPastStepOne()
+    Public Sub BackAndCancelFollowTheirFlagsOnlyPastStepOne()
         Dim back As Control = Part("btn_Back")
         Dim cancel As Control = Part("btn_Cancel")
         m_Wizard.BackButtonEnabled = True
@@ -109,7 +109,7 @@ Public Class WizardTests
     End Sub
 
     <Fact>
-    Public Sub J6_BarIsCentredInWidthOrInAutoScrollMinSize()
+    Public Sub BarIsCentredInWidthOrInAutoScrollMinSize()
         Dim bar As Control = Part("CWizardProgessBar1")
         m_Wizard.Width = 700
         Assert.Equal(CInt((700 - bar.Width) / 2), bar.Left)
@@ -119,7 +119,7 @@ Public Class WizardTests
     End Sub
 
     <Fact>
-    Public Sub J7_NumberBarMarksTheCurrentStep()
+    Public Sub NumberBarMarksTheCurrentStep()
         Dim numbers As Control = Part("CJaldetoNumberBar1")
         Dim atStep1 As New Bitmap(numbers.Width, numbers.Height)
         Dim atStep2 As New Bitmap(numbers.Width, numbers.Height)
@@ -136,7 +136,7 @@ Public Class WizardTests
     End Sub
 
     <Fact>
-    Public Sub J8_ButtonsShowTheirType()
+    Public Sub ButtonsShowTheirType()
         Dim nextBtn As Control = Part("btn_Next")
         Assert.Equal("< Back", Part("btn_Back").Text)
         Assert.Equal("Next >", nextBtn.Text)
